@@ -68,7 +68,7 @@ Public Class CC
         baseDB = GetBaseList()
         ' No database is named. pg_database is a shared catalog, so the list is the same
         ' whichever database the server opens.
-        cnst = "Server='" & server & "';Port='" & port & "';User Id='" & user & "';Password='" & pw & "';Encoding=UNICODE"
+        cnst = "Server='" & server & "';Port='" & port & "';User Id='" & user & "';Password='" & pw & "'"
 
         Using cn As New NpgsqlConnection(cnst)
             sql = "SELECT datname FROM pg_database"

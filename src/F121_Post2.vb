@@ -372,9 +372,9 @@ Public Class F121_Post2
                 For i = 0 To Cnt - 1    'パラメータの追加, Npgsqlの場合はパラメータに値セット
                     Dim WFld As String = "f" & CC.PadLeft0(i.ToString, 3)
                     If Reader.IsDBNull(i) Then
-                        .Parameters.Add(WFld, DBNull.Value)
+                        .Parameters.AddWithValue(WFld, DBNull.Value)
                     Else
-                        .Parameters.Add(WFld, Reader(i))
+                        .Parameters.AddWithValue(WFld, Reader(i))
                     End If
                 Next
                 Try

@@ -335,9 +335,9 @@ Public Class F122_Post3
                 If rd.IsDBNull(pcol) Then
                     Select Case dataTypes(pcol)
                         Case "INT", "DEC", "SIN", "DAT"
-                            osins.Parameters.Add(pstr, DBNull.Value)
+                            osins.Parameters.AddWithValue(pstr, DBNull.Value)
                         Case Else
-                            osins.Parameters.Add(pstr, String.Empty)
+                            osins.Parameters.AddWithValue(pstr, String.Empty)
                     End Select
                 Else
 
@@ -347,9 +347,9 @@ Public Class F122_Post3
                             ' A non-numeric value for a numeric column is stored as NULL rather
                             ' than failing the row.
                             If IsNumeric(rWk) Then
-                                osins.Parameters.Add(pstr, rWk)
+                                osins.Parameters.AddWithValue(pstr, rWk)
                             Else
-                                osins.Parameters.Add(pstr, DBNull.Value)
+                                osins.Parameters.AddWithValue(pstr, DBNull.Value)
                             End If
                         Case "BOO"
                             Dim bol As Boolean
@@ -357,26 +357,26 @@ Public Class F122_Post3
                             ' Accepts "True"/"False" text first, then integers, where any nonzero
                             ' value such as -1 counts as True.
                             If Boolean.TryParse(rWk.ToString(), bol) Then
-                                osins.Parameters.Add(pstr, bol)
+                                osins.Parameters.AddWithValue(pstr, bol)
                             ElseIf Integer.TryParse(rWk.ToString(), intVal) Then
                                 Try
                                     bol = (intVal <> 0)
-                                    osins.Parameters.Add(pstr, bol)
+                                    osins.Parameters.AddWithValue(pstr, bol)
                                 Catch ex As Exception
-                                    osins.Parameters.Add(pstr, DBNull.Value)
+                                    osins.Parameters.AddWithValue(pstr, DBNull.Value)
                                 End Try
                             Else
-                                osins.Parameters.Add(pstr, DBNull.Value)
+                                osins.Parameters.AddWithValue(pstr, DBNull.Value)
                             End If
                         Case "DAT"
                             Dim dat As Date
                             If Date.TryParse(rWk.ToString(), dat) Then
-                                osins.Parameters.Add(pstr, dat)
+                                osins.Parameters.AddWithValue(pstr, dat)
                             Else
-                                osins.Parameters.Add(pstr, DBNull.Value)
+                                osins.Parameters.AddWithValue(pstr, DBNull.Value)
                             End If
                         Case Else
-                            osins.Parameters.Add(pstr, rWk)
+                            osins.Parameters.AddWithValue(pstr, rWk)
                     End Select
 
                 End If
