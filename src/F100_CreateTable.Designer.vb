@@ -204,7 +204,6 @@ Partial Class F100_CreateTable
         Me.clmSize.DefaultCellStyle = DataGridViewCellStyle1
         Me.clmSize.HeaderText = "Size"
         Me.clmSize.Name = "clmSize"
-        Me.clmSize.ReadOnly = True
         '
         'clmPKey
         '
