@@ -164,7 +164,8 @@ Public Class CC
         ' StreamWriter does not create folders, so %APPDATA%\postgresql must already exist.
         dstFilefp = ROAM_FLD & "postgresql\pgpass.conf"
         data = vhost & ":" & vport & ":*:" & vuser & ":" & vpw
-        sw = New StreamWriter(dstFilefp, False, System.Text.Encoding.Default)
+        ' Without a byte-order mark, which libpq would read as part of the host name.
+        sw = New StreamWriter(dstFilefp, False, New UTF8Encoding(False))
         Using sw
             sw.Write(data)
             sw.Close()
@@ -191,13 +192,14 @@ Public Class CC
     End Function
 
     ''' <summary>
-    ''' An empty string becomes "\".
+    ''' Ends the folder with the system's separator ("\" on Windows). An empty string becomes the
+    ''' separator alone.
     ''' </summary>
     Public Shared Function AdjustDir(vdir As String) As String
         Dim vRtn As String
         vRtn = vdir
-        If vRtn.EndsWith("\") = False Then
-            vRtn = vRtn & "\"
+        If vRtn.EndsWith(Path.DirectorySeparatorChar) = False Then
+            vRtn = vRtn & Path.DirectorySeparatorChar
         End If
         Return vRtn
     End Function
