@@ -46,7 +46,7 @@ Partial Class F111_TableView
         Me.lblRecord.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.lblRecord.Name = "lblRecord"
         Me.lblRecord.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblRecord.Size = New System.Drawing.Size(175, 27)
+        Me.lblRecord.Size = New System.Drawing.Size(175, 19)
         Me.lblRecord.TabIndex = 3
         Me.lblRecord.Text = "レコード数：  "
         '
@@ -60,7 +60,7 @@ Partial Class F111_TableView
         Me.lblField.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.lblField.Name = "lblField"
         Me.lblField.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.lblField.Size = New System.Drawing.Size(184, 27)
+        Me.lblField.Size = New System.Drawing.Size(184, 19)
         Me.lblField.TabIndex = 2
         Me.lblField.Text = "フィールド数：  "
         '
