@@ -72,7 +72,7 @@ Partial Class FWaitDialog
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(452, 180)
+        Me.ClientSize = New System.Drawing.Size(452, 190)
         Me.ControlBox = False
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.lblProgressMsg)

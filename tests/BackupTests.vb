@@ -34,7 +34,9 @@ Public Class BackupTests
                  form.txtPort1.Text = Pg.Port
                  Raise(form.cbxDbBU, "DropDown")
                  form.cbxDbBU.SelectedItem = Pg.TestDb
+                 Assert.NotEqual(Pg.Password, TelnoTor.My.Settings.F140PW1)
                  Assert.Equal({"OK"}, Click(form.btnBackup, file))
+                 Assert.Equal(folder, TelnoTor.My.Settings.F140SaveFolder)
                  Dim dump As String = IO.File.ReadAllText(file)
                  Assert.Contains("CREATE TABLE public.goods", dump)
                  Assert.Contains("1" & vbTab & "a", dump)
