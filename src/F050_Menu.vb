@@ -70,6 +70,8 @@ Public Class F050_Menu
     Private Sub Form_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If _toNext = True Then
         ElseIf _toEnd = True Then
+            ' Mono's Application.Exit raises this event on this form again; it must then do nothing.
+            _toNext = True
             System.Windows.Forms.Application.Exit()
         Else
             F000_LogIn.Show()     'データベースLogInを表示

@@ -21,4 +21,15 @@ Public Class MenuTests
              End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EndDeletesTheWorkFileAndClosesEveryScreen()
+        OnUi(Sub()
+                 Dim menu As F050_Menu = LogIn()
+                 IO.File.WriteAllBytes(TelnoTor.CC.AccessOP, {})
+                 Click(menu.btnEnd)
+                 Assert.False(IO.File.Exists(TelnoTor.CC.AccessOP))
+                 Assert.Empty(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible))
+             End Sub)
+    End Sub
+
 End Class
