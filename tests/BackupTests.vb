@@ -23,7 +23,7 @@ Public Class BackupTests
     <Fact>
     Public Sub BacksUpADatabaseAndRestoresItIntoAnother()
         OnUi(Sub()
-                 Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "telnotor-" & Guid.NewGuid().ToString("N"))).FullName
+                 Dim folder As String = NewFolder()
                  Dim file As String = Path.Combine(folder, "backup.sql")
                  Pg.Rows("CREATE TABLE goods (id integer, name varchar(10)); INSERT INTO goods VALUES (1, 'a'), (2, 'b')")
                  Pg.Recreate("telnotor_restore")

@@ -130,6 +130,13 @@ Public Module Driver
         Next
     End Sub
 
+    ''' <summary>
+    ''' A new empty folder for the files a test makes.
+    ''' </summary>
+    Public Function NewFolder() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "telnotor-" & Guid.NewGuid().ToString("N"))).FullName
+    End Function
+
     Public Function Find(Of T As Control)(form As Control, name As String) As T
         Return CType(form.Controls.Find(name, True).Single(), T)
     End Function

@@ -7,7 +7,7 @@ Public Class ExcelSaveTests
     <Fact>
     Public Sub SavesTheShownTableAsAnExcelFile()
         OnUi(Sub()
-                 Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "telnotor-" & Guid.NewGuid().ToString("N"))).FullName
+                 Dim folder As String = NewFolder()
                  Dim file As String = Path.Combine(folder, "goods.xls")
                  Dim form As F110_TableRead = ReadTests.OpenRead("CREATE TABLE goods (code varchar(5), qty integer); INSERT INTO goods VALUES ('007', 3), (NULL, 12)")
                  form.txtSQL.Text = "SELECT * FROM goods ORDER BY qty"

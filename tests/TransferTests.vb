@@ -6,10 +6,6 @@ Imports Xunit
 
 Public Class TransferTests
 
-    Private Shared Function NewFolder() As String
-        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "telnotor-" & Guid.NewGuid().ToString("N"))).FullName
-    End Function
-
     ''' <summary>
     ''' An "Access database" as this machine has it: an SQLite file, here with table items.
     ''' </summary>
