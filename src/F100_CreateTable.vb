@@ -302,14 +302,15 @@ Public Class F100_CreateTable
 
     Private Sub grdView_RowsAdded( _
     ByVal sender As Object, _
-    ByVal e As DataGridViewRowsAddedEventArgs) _
-    Handles grdView.RowsAdded
+    ByVal e As EventArgs) _
+    Handles grdView.RowsAdded, grdView.UserAddedRow
 
         Dim n As Integer = grdView.Rows.Count
         If n <= 1 Then Exit Sub
 
         ' Count - 2 is the row just before the new-row placeholder. The type column has no list of
         ' its own, so every row gets its items here. Count <= 1 means only the placeholder exists.
+        ' Mono raises only UserAddedRow for a row that the user adds, and .NET raises both.
         Dim grow As DataGridViewRow = grdView.Rows(grdView.Rows.Count - 2)
         Dim gcell As DataGridViewCell = grow.Cells(CLM_TYP)
         SetItems2DgvComboTypeCell(gcell)
@@ -925,6 +926,8 @@ EXT:
         Dim ccmb As New DataGridViewComboBoxCell
         ccmb = CType(vcell, DataGridViewComboBoxCell)
 
+        ' The list is filled afresh, because ↑ and ↓ raise RowsAdded for a row that has it already.
+        ccmb.Items.Clear()
         Dim i As Integer
         For i = 0 To TYPCOL.Length - 1
             ccmb.Items.Add(TYPCOL(i))

@@ -28,7 +28,8 @@ Public Class CreateTableTests
     End Function
 
     Private Shared Sub AddColumn(grid As DataGridView, name As String, type As String, Optional size As String = Nothing)
-        Dim row As Integer = grid.Rows.Add()
+        ' The name is typed into the new-row placeholder, which makes it a row, as the user's typing does.
+        Dim row As Integer = grid.NewRowIndex
         SetCell(grid, row, "clmName", name)
         SetCell(grid, row, "clmType", type)
         If size IsNot Nothing Then SetCell(grid, row, "clmSize", size)
