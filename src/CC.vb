@@ -100,9 +100,10 @@ Public Class CC
         Dim sql As String
         cnst = My.Settings.CnSt
         Using cn As New NpgsqlConnection(cnst)
-            ' attnum > 0 leaves out system columns, which have negative numbers. ORDER BY
-            ' attnum gives the table's definition order.
-            sql = "SELECT att.attname FROM pg_attribute att INNER JOIN pg_class as class ON class.oid = att.attrelid WHERE att.attnum > 0 AND class.relname = @relname ORDER BY att.attnum"
+            ' attnum > 0 leaves out system columns, which have negative numbers, and dropped
+            ' columns are left out too. The table is the one that its bare name reaches, not a
+            ' namesake in another schema. ORDER BY attnum gives the table's definition order.
+            sql = "SELECT att.attname FROM pg_attribute att INNER JOIN pg_class as class ON class.oid = att.attrelid WHERE att.attnum > 0 AND NOT att.attisdropped AND pg_table_is_visible(class.oid) AND class.relname = @relname ORDER BY att.attnum"
             Try
                 Using da As New NpgsqlDataAdapter(sql, cn)
                     da.SelectCommand.Parameters.AddWithValue("@relname", vtable)

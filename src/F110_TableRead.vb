@@ -107,9 +107,10 @@ Public Class F110_TableRead
 
     ''' <summary>
     ''' The SQL is rebuilt here rather than in ItemCheck, because inside ItemCheck the checked items
-    ''' still hold the old state.
+    ''' still hold the old state. A click or key on the item already selected toggles its check
+    ''' without a selection change, so the SQL is also rebuilt when the mouse button or key is let go.
     ''' </summary>
-    Private Sub lbxField_SIChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxField.SelectedIndexChanged
+    Private Sub lbxField_SIChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxField.SelectedIndexChanged, lbxField.MouseUp, lbxField.KeyUp
         Call PutSQL()
     End Sub
 
@@ -162,8 +163,13 @@ Public Class F110_TableRead
 
         tcount = vcount
         Using cn As New NpgsqlConnection(_cnst)
-            cn.Open()
             Try
+                cn.Open()
+                ' The session is read-only, so a data-changing statement after the SELECT fails
+                ' instead of running.
+                Using ro As New NpgsqlCommand("SET SESSION CHARACTERISTICS AS TRANSACTION READ ONLY", cn)
+                    ro.ExecuteNonQuery()
+                End Using
                 Using command As New NpgsqlCommand(vsql, cn)
                     Dim dr As NpgsqlDataReader = command.ExecuteReader()
                     Dim fc As Integer = dr.FieldCount

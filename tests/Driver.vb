@@ -153,6 +153,17 @@ Public Module Driver
     End Sub
 
     ''' <summary>
+    ''' Presses and lets go a key whose character code is its key code (Space, say) on a control,
+    ''' through the control's own message handling, as the keyboard does.
+    ''' </summary>
+    Public Sub Press(control As Control, key As Keys)
+        Dim handle As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)
+        For Each message As Integer In {&H100, &H102, &H101} ' WM_KEYDOWN, WM_CHAR, WM_KEYUP
+            handle.Invoke(control, {System.Windows.Forms.Message.Create(control.Handle, message, New IntPtr(key), IntPtr.Zero)})
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Logs in to the test database through the main form, and returns the menu it opens.
     ''' </summary>
     Public Function LogIn() As F050_Menu
@@ -196,6 +207,16 @@ Public Module Pg
                 End Using
             Next
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Makes the test database refuse new connections, as a server out of reach does, or take them again.
+    ''' </summary>
+    Public Sub AllowConnections(allow As Boolean)
+        Using cn As NpgsqlConnection = Connect("postgres"), cmd As New NpgsqlCommand($"ALTER DATABASE {TestDb} ALLOW_CONNECTIONS {allow}", cn)
+            cmd.ExecuteNonQuery()
+        End Using
+        NpgsqlConnection.ClearAllPools()
     End Sub
 
     ''' <summary>

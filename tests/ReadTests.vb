@@ -33,10 +33,14 @@ Public Class ReadTests
     <Fact>
     Public Sub ReadsTheChosenFieldsUnderTheCondition()
         OnUi(Sub()
-                 Dim form As F110_TableRead = OpenRead("CREATE TABLE goods (id integer, name varchar(10)); INSERT INTO goods VALUES (1, 'a'), (2, 'b'), (3, 'b'), (4, NULL)")
+                 Dim form As F110_TableRead = OpenRead("CREATE TABLE goods (id integer, gone integer, name varchar(10)); ALTER TABLE goods DROP COLUMN gone; " &
+                                                       "CREATE SCHEMA other; CREATE TABLE other.goods (secret integer); INSERT INTO goods VALUES (1, 'a'), (2, 'b'), (3, 'b'), (4, NULL)")
+                 Assert.Equal({"*", "id", "name"}, form.lbxField.Items.Cast(Of String))
                  Assert.Equal("SELECT * FROM goods ", form.txtSQL.Text)
-                 form.lbxField.SetItemChecked(2, True)
+                 ' name is selected, then checked with the keyboard.
                  form.lbxField.SelectedIndex = 2
+                 Press(form.lbxField, Keys.Space)
+                 Assert.Equal("SELECT ""name"" FROM goods ", form.txtSQL.Text)
                  form.cbxSelect.SelectedIndex = 1
                  form.txtCondition.Text = "WHERE id > 1 ORDER BY 1"
                  Assert.Equal("SELECT DISTINCT ""name"" FROM goods WHERE id > 1 ORDER BY 1", form.txtSQL.Text)
@@ -76,6 +80,14 @@ Public Class ReadTests
                      Assert.Equal({refusal(1)}, Click(form.btnRead))
                  Next
                  Assert.Single(Pg.Rows("SELECT 1 FROM pg_tables WHERE tablename = 'goods'"))
+                 ' A data-changing statement after the SELECT does not run.
+                 form.txtSQL.Text = "SELECT * FROM goods; INSERT INTO goods VALUES (1)"
+                 Assert.Single(Click(form.btnRead))
+                 Assert.Empty(Pg.Rows("SELECT * FROM goods"))
+                 ' A server out of reach is told, and the screen is usable again.
+                 Pg.AllowConnections(False)
+                 Assert.Contains("not currently accepting connections", Assert.Single(Click(form.btnRead)))
+                 Assert.True(form.Enabled)
              End Sub)
     End Sub
 
