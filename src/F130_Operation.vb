@@ -62,10 +62,10 @@ Public Class F130_Operation
 
         Using cn As New NpgsqlConnection(_cnst)
 
-            cn.Open()
             Dim cm As New NpgsqlCommand(str, cn)
 
             Try
+                cn.Open()
                 Dim iCnt As Integer = cm.ExecuteNonQuery
 
                 ' A row count means nothing for DROP TABLE, so the table list is reloaded instead.
@@ -74,7 +74,9 @@ Public Class F130_Operation
                 If ContainDropTable(str) Then
                     CC.ShowMsg("OK ", "INF")
                     If chkAutoSql.Checked Then
+                        _eventTb = False
                         txtSQL.Clear()
+                        _eventTb = True
                     End If
                     FillLbxTable()
                     txtField.Clear()

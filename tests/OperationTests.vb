@@ -33,6 +33,11 @@ Public Class OperationTests
                  Assert.Equal("", form.txtField.Text)
                  form.txtSQL.Text = "DROP TABLE goods"
                  Assert.StartsWith("このSQL文は、実施不可能です。", Click(form.btnExecute)(1))
+                 ' A server out of reach is told the same way, and the screen is usable again.
+                 Pg.AllowConnections(False)
+                 Assert.StartsWith("このSQL文は、実施不可能です。", Click(form.btnExecute)(1))
+                 Assert.True(form.btnExecute.Enabled)
+                 Assert.NotEqual(Cursors.WaitCursor, form.Cursor)
              End Sub)
     End Sub
 
