@@ -142,8 +142,8 @@ Public Class F100_CreateTable
         lblTest.Text = sql
         If CC.MsgCanceled("表示されているテーブルを作成します。") Then Exit Sub
 
-        CreateTable(sql)
-        ClearForm()
+        ' The grid is kept when the table could not be created, so the columns can be corrected.
+        If CreateTable(sql) Then ClearForm()
 
     End Sub
 
@@ -662,20 +662,23 @@ EXT:
         '　２．DEFAULT、NOT NULLの設定
         If vclm.pkey Then
             lstPK.Add(vclm.clmname)
-        Else
+        End If
 
-            If vclm.def.Length > 0 Then
-                rtn += " DEFAULT "
-                Select Case vclm.clmtype
-                    ' Only integer and numeric defaults are written bare. Every other type gets a
-                    ' quoted literal with single quotes doubled, so O'Neil becomes 'O''Neil', and
-                    ' PostgreSQL casts the literal to the column type.
-                    Case TYP_INT, TYP_NUM
-                        rtn += vclm.def
-                    Case Else
-                        rtn += "'" & vclm.def.Replace("'", "''") & "'"
-                End Select
-            End If
+        ' A primary key keeps its DEFAULT too, once CheckSColumn's prompt was accepted.
+        If vclm.def.Length > 0 Then
+            rtn += " DEFAULT "
+            Select Case vclm.clmtype
+                ' Only integer and numeric defaults are written bare. Every other type gets a
+                ' quoted literal with single quotes doubled, so O'Neil becomes 'O''Neil', and
+                ' PostgreSQL casts the literal to the column type.
+                Case TYP_INT, TYP_NUM
+                    rtn += vclm.def
+                Case Else
+                    rtn += "'" & vclm.def.Replace("'", "''") & "'"
+            End Select
+        End If
+
+        If Not vclm.pkey Then
 
             If vclm.notnull Then
                 rtn += " NOT NULL"
@@ -837,11 +840,12 @@ EXT:
 
     '*----------------------------------------------------------------------
     '* 機能：   テーブルを作成する
-    '* 戻値：   なし
+    '* 戻値：   True  ： 作成した
+    '*          False ： 作成できなかった
     '* 引数：   sql　：　作成用SQL文
     '* 備考：
     '*----------------------------------------------------------------------
-    Private Sub CreateTable(ByVal sql As String)
+    Private Function CreateTable(ByVal sql As String) As Boolean
 
         Try
             Using conn As New NpgsqlConnection(_cnst)
@@ -853,13 +857,14 @@ EXT:
             End Using
 
             CC.ShowMsg("OK", "INF")
+            CreateTable = True
 
         Catch ex As Exception
             CC.ShowMsg(ex.Message, "EXC")
 
         End Try
 
-    End Sub
+    End Function
 
     '*----------------------------------------------------------------------
     '* 機能：   上下ボタンの利用可非を設定する

@@ -46,6 +46,7 @@ Public Class CreateTableTests
                  AddColumn(grid, "price", "decimal", "10,2")
                  AddColumn(grid, "dropped", "text")
                  SetCell(grid, 1, "clmPKey", True)
+                 SetCell(grid, 1, "clmDefault", "7")
                  SetCell(grid, 0, "clmNNull", True)
                  SetCell(grid, 2, "clmDefault", "0")
                  SetCell(grid, 2, "clmCheck", "price >= 0")
@@ -57,8 +58,8 @@ Public Class CreateTableTests
                  grid.Rows(3).Selected = True
                  Assert.Equal({"選択されている行を削除します。"}, Click(form.btnDelete))
                  Dim messages As List(Of String) = Click(Find(Of Button)(form, "btnCreate"))
-                 Assert.Equal({"表示されているテーブルを作成します。", "OK"}, messages)
-                 Assert.Equal("CREATE TABLE goods (id integer,name varchar(20) NOT NULL,price decimal(10,2) DEFAULT '0' check(price >= 0), PRIMARY KEY(id))",
+                 Assert.Equal({"[id]カラムで、主キーにDEFAULT値が設定されていますが、" & vbCrLf & "この設定でよろしいですか。", "表示されているテーブルを作成します。", "OK"}, messages)
+                 Assert.Equal("CREATE TABLE goods (id integer DEFAULT 7,name varchar(20) NOT NULL,price decimal(10,2) DEFAULT '0' check(price >= 0), PRIMARY KEY(id))",
                               Find(Of Label)(form, "lblTest").Text)
                  Assert.Equal({"id|integer|NO", "name|character varying|NO", "price|numeric|YES"},
                               Pg.Rows("SELECT column_name, data_type, is_nullable FROM information_schema.columns WHERE table_name = 'goods' ORDER BY ordinal_position"))
@@ -79,6 +80,11 @@ Public Class CreateTableTests
                  table.Text = "items"
                  AddColumn(grid, "code", "varchar")
                  Assert.Equal({"[code]カラムのサイズを入力してください。"}, Click(create))
+                 ' The server refuses the CHECK, and the grid is kept to correct it.
+                 SetCell(grid, 0, "clmSize", "5")
+                 SetCell(grid, 0, "clmCheck", "nosuch > 0")
+                 Assert.Equal("表示されているテーブルを作成します。", Click(create)(0))
+                 Assert.Equal("code", grid.Rows(0).Cells("clmName").Value)
                  Assert.Empty(Pg.Rows("SELECT 1 FROM pg_tables WHERE tablename = 'items'"))
                  AddColumn(grid, "price", "decimal")
                  Assert.StartsWith("decimal型の[Size]は", Assert.Single(SetCell(grid, 1, "clmSize", "2,2")))
