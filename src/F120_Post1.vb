@@ -336,12 +336,13 @@ Public Class F120_Post1
                 ' Column 2 of the schema table is TABLE_NAME.
                 sheet = dr(2).ToString.Trim                                         ' 全てのシートをリストに表示する（ttl）
                 ' Only names ending in "$" are listed, with the "$" removed. ToNextForm adds it
-                ' back: "Sheet1$" is listed as "Sheet1" and queried as [Sheet1$].
+                ' back: "Sheet1$" is listed as "Sheet1" and queried as [Sheet1$]. A name with a
+                ' space or sign comes quoted: "'My Sheet$'" is listed as "My Sheet".
                 If sheet.Substring(sheet.Length - 1, 1) = "$" Then                  ' $で終わるもの（sheet）
                     sheet = sheet.Substring(0, sheet.Length - 1)
                     cbxXlsSheetFrom.Items.Add(sheet)
-                ElseIf sheet.Substring(0, 1) = "'" And sheet.Substring(sheet.Length - 1, 1) = "$" Then
-                    sheet = sheet.Substring(1, sheet.Length - 2)
+                ElseIf sheet.Substring(0, 1) = "'" And sheet.EndsWith("$'") Then
+                    sheet = sheet.Substring(1, sheet.Length - 3)
                     cbxXlsSheetFrom.Items.Add(sheet)
                 End If
             Next

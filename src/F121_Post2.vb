@@ -106,7 +106,10 @@ Public Class F121_Post2
         Try
             Post()
         Catch ex As Exception
+            ' Post leaves the wait cursor and its button off when it stops on an error of its own.
+            Me.Cursor = Cursors.Default
             CC.ShowMsg(ex.Message, "EXC")
+            btnPost.Enabled = True
         End Try
     End Sub
 
@@ -289,7 +292,12 @@ Public Class F121_Post2
         CmdStr = "CREATE TABLE " & CC.ToTable120 & "("
         Cnn.Open()
         Cmd = New OleDbCommand("SELECT " & WFields & " FROM TF120", Cnn)
-        Reader = Cmd.ExecuteReader()
+        Try
+            Reader = Cmd.ExecuteReader()
+        Catch
+            Cnn.Close()
+            Throw
+        End Try
         Dim WType As String, WFldType As String
         Dim WFTyp(Cnt - 1) As Integer
         For i = 0 To Cnt - 1
@@ -307,7 +315,7 @@ Public Class F121_Post2
                     WFldType = " decimal, "
                     WFTyp(i) = EF122.FvNumric
                 Case "DOU"
-                    WFldType = " real, "
+                    WFldType = " double precision, "
                     WFTyp(i) = EF122.FvNumric
                 Case "INT"
                     WFldType = " integer, "
@@ -324,14 +332,15 @@ Public Class F121_Post2
         CmdStr = CmdStr.Substring(0, CmdStr.Length - 1) & ")"   'クローズ
 
         Dim Cnn2 As New NpgsqlConnection(_cnst)
-        Cnn2.Open()
         Dim Cmd2 As New NpgsqlCommand
         With Cmd2
             .Connection = Cnn2
             .CommandText = CmdStr       ' CREATE TABLE 実行
             Try
-                ' If CREATE TABLE fails, for example because the table already exists, nothing is
-                ' inserted. All three connection objects are closed before returning.
+                ' If the server cannot be reached or CREATE TABLE fails, for example because the
+                ' table already exists, nothing is inserted. All three connection objects are
+                ' closed before returning.
+                Cnn2.Open()
                 .ExecuteNonQuery()
             Catch ex As Exception
                 Cnn2.Close()

@@ -43,7 +43,11 @@ Public Class F122_Post3
         Try
             Post()
         Catch ex As Exception
+            ' Post leaves the wait cursor and its button off when it stops on an error of its own.
+            lblMsg.Text = "メッセージ ："
+            Me.Cursor = Cursors.Default
             CC.ShowMsg(ex.Message, "EXC")
+            btnPost.Enabled = True
         End Try
     End Sub
 
@@ -239,7 +243,13 @@ Public Class F122_Post3
         Dim cn As New OleDb.OleDbConnection(PreCnStAc & AccessOP)
         cn.Open()
         Dim cmd As New OleDb.OleDbCommand("SELECT " & pcTo & " FROM TF120", cn)
-        Dim rd As OleDb.OleDbDataReader = cmd.ExecuteReader
+        Dim rd As OleDb.OleDbDataReader
+        Try
+            rd = cmd.ExecuteReader
+        Catch
+            cn.Close()
+            Throw
+        End Try
 
         ' This is the row step for progress messages. Convert.ToInt32 rounds, so 250 records gives
         ' 25. The minimum of 1 keeps the Mod below from dividing by zero when there are fewer than
@@ -249,20 +259,21 @@ Public Class F122_Post3
 
         '転記先への接続
         Dim oc As New Npgsql.NpgsqlConnection(_cnst)
-        oc.Open()
         Dim dataTypes(colTo - 1) As String
         Dim ocSelect As String = "SELECT " & postTo & " FROM " & ToTable120
 
-        ' This only reads column types. A wrong table or column name fails here, before anything
-        ' is written.
+        ' This only reads column types. A server that cannot be reached, or a wrong table or
+        ' column name, fails here, before anything is written.
         Using oscmd As New Npgsql.NpgsqlCommand(ocSelect, oc)
             Try
+                oc.Open()
                 Using ord As Npgsql.NpgsqlDataReader = oscmd.ExecuteReader()
                     ' Index pcol pairs source column pcol (ListSelected order) with destination
                     ' column pcol (List-B order). Both column lists must stay in the same order.
                     For pcol = 0 To colTo - 1                               '転記先フィールド項目の数値だけループ
                         ' Takes the 3 characters after "System.", so Int32 and Int64 give "INT",
-                        ' Decimal gives "DEC", Single "SIN", DateTime "DAT" and Boolean "BOO".
+                        ' Decimal gives "DEC", Single "SIN", Double "DOU", DateTime "DAT", Boolean
+                        ' "BOO" and String "STR".
                         ' Other types fall to Case Else below.
                         dataTypes(pcol) = ord.GetFieldType(pcol).ToString().Substring(7, 3).ToUpper
                         'フィールド種類（3文字大文字）を取得
@@ -330,24 +341,25 @@ Public Class F122_Post3
             'フィールドのアタッチ
             For pcol = 0 To colTo - 1
                 Dim pstr As String = "f" & PadLeft0(pcol.ToString(), 3)
-                ' A null goes in as NULL only for numeric and date columns. Every other type gets
-                ' an empty string instead.
+                ' A null goes in as an empty string for text columns, and as NULL for every other
+                ' type, which would refuse an empty string.
                 If rd.IsDBNull(pcol) Then
                     Select Case dataTypes(pcol)
-                        Case "INT", "DEC", "SIN", "DAT"
-                            osins.Parameters.AddWithValue(pstr, DBNull.Value)
-                        Case Else
+                        Case "STR"
                             osins.Parameters.AddWithValue(pstr, String.Empty)
+                        Case Else
+                            osins.Parameters.AddWithValue(pstr, DBNull.Value)
                     End Select
                 Else
 
                     Dim rWk As Object = rd.Item(pcol)
                     Select Case dataTypes(pcol)
-                        Case "INT", "DEC", "SIN"
+                        Case "INT", "DEC", "SIN", "DOU"
                             ' A non-numeric value for a numeric column is stored as NULL rather
-                            ' than failing the row.
+                            ' than failing the row. Numeric text goes as a number, which the
+                            ' server takes for the column's type.
                             If IsNumeric(rWk) Then
-                                osins.Parameters.AddWithValue(pstr, rWk)
+                                osins.Parameters.AddWithValue(pstr, If(TypeOf rWk Is String, CDec(rWk), rWk))
                             Else
                                 osins.Parameters.AddWithValue(pstr, DBNull.Value)
                             End If

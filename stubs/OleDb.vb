@@ -2,8 +2,8 @@
 ' Windows DLLs. Built into the program only when it is not built on Windows; these types are then
 ' taken over the ones in System.Data. The "Access database" of a connection string is an SQLite
 ' file (Mono.Data.Sqlite; a zero-byte file is an empty database), and with "Extended
-' Properties=Excel" the file is a workbook read with NPOI: each sheet is a table "Name$" whose
-' row 1 holds the column names. Only the members and the SQL that the transfer forms use are here.
+' Properties=Excel" the file is a workbook read with NPOI: each sheet is a table "Name$" ("'My
+' Sheet$'" where the name has other than letters, digits and _) whose row 1 holds the column names. Only the members and the SQL that the transfer forms use are here.
 Imports System.Data.Common
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -59,7 +59,8 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         ''' <summary>
-        ''' The tables of the database, or the sheets of the workbook as "Name$".
+        ''' The tables of the database, or the sheets of the workbook as "Name$", quoted as Jet
+        ''' quotes them where the name has other than letters, digits and _.
         ''' </summary>
         Public Function GetOleDbSchemaTable(schema As Guid, restrictions As Object()) As DataTable
             Dim dt As New DataTable
@@ -68,7 +69,9 @@ Namespace Global.System.Data.OleDb
             Next
             If _isExcel Then
                 For i As Integer = 0 To _book.NumberOfSheets - 1
-                    dt.Rows.Add(Nothing, Nothing, _book.GetSheetName(i) & "$", "TABLE")
+                    Dim name As String = _book.GetSheetName(i) & "$"
+                    If Regex.IsMatch(name, "[^\w$]") Then name = "'" & name & "'"
+                    dt.Rows.Add(Nothing, Nothing, name, "TABLE")
                 Next
             Else
                 Using cmd As New SqliteCommand("SELECT name FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%' ORDER BY name", _db)

@@ -46,15 +46,21 @@ Public Class TransferTests
     <Fact>
     Public Sub TransfersAnAccessTableIntoANewTable()
         OnUi(Sub()
-                 Dim file As String = MakeAccess("('a', 1, 1.5, '2024-01-02 00:00:00'), ('b', NULL, NULL, NULL)")
+                 Dim file As String = MakeAccess("('a', 1, 1.23456789, '2024-01-02 00:00:00'), ('b', NULL, NULL, NULL)")
                  Assert.Empty(ChooseAccess(OpenTransfer(), file, newTable:="goods"))
                  Dim step2 As F121_Post2 = Shown(Of F121_Post2)()
                  Assert.False(step2.btnNext.Enabled)
                  Click(step2.btnSelectAll)
+                 ' A server out of reach is told, and the transfer can be started again.
+                 Pg.AllowConnections(False)
+                 Assert.Contains("not currently accepting connections", Click(step2.btnPost)(1))
+                 Assert.True(step2.btnPost.Enabled)
+                 Assert.NotEqual(Cursors.WaitCursor, step2.Cursor)
+                 Pg.AllowConnections(True)
                  Assert.Equal({"新規テーブル [goods] を作成してデータを転記します。", "新規テーブル [goods] へのデータ転記を終了しました。"}, Click(step2.btnPost))
-                 Assert.Equal({"code|character varying", "qty|integer", "price|real", "day|date"},
+                 Assert.Equal({"code|character varying", "qty|integer", "price|double precision", "day|date"},
                               Pg.Rows("SELECT column_name, data_type FROM information_schema.columns WHERE table_name = 'goods' ORDER BY ordinal_position"))
-                 Assert.Equal({"a|1|1.5|2024-01-02", "b|NULL|NULL|NULL"}, Pg.Rows("SELECT code, qty, price, to_char(day, 'YYYY-MM-DD') FROM goods ORDER BY code"))
+                 Assert.Equal({"a|1|1.23456789|2024-01-02", "b|NULL|NULL|NULL"}, Pg.Rows("SELECT code, qty, price, to_char(day, 'YYYY-MM-DD') FROM goods ORDER BY code"))
              End Sub)
     End Sub
 
@@ -63,7 +69,7 @@ Public Class TransferTests
         OnUi(Sub()
                  Dim file As String = Path.Combine(NewFolder(), "source.xls")
                  Dim book As New HSSFWorkbook()
-                 Dim sheet As ISheet = book.CreateSheet("Stock")
+                 Dim sheet As ISheet = book.CreateSheet("My Stock")
                  Dim dateStyle As ICellStyle = book.CreateCellStyle()
                  dateStyle.DataFormat = book.CreateDataFormat().GetFormat("yyyy-mm-dd")
                  For Each text As String In {"code|qty|day", "a|1|2024-01-02", "|2.5|", "c||2024-03-04"}
@@ -88,7 +94,7 @@ Public Class TransferTests
                  Dim form As F120_Post1 = OpenTransfer()
                  form.rdoExcelFrom.Checked = True
                  Click(form.btnXlsFrom, file)
-                 Assert.Equal({"Stock"}, form.cbxXlsSheetFrom.Items.Cast(Of String))
+                 Assert.Equal({"My Stock"}, form.cbxXlsSheetFrom.Items.Cast(Of String))
                  form.cbxXlsSheetFrom.SelectedIndex = 0
                  form.rdoToDBTableNew.Checked = True
                  form.txtToDBTable.Text = "stock"
@@ -96,7 +102,7 @@ Public Class TransferTests
                  Dim step2 As F121_Post2 = Shown(Of F121_Post2)()
                  Click(step2.btnSelectAll)
                  Assert.Equal("新規テーブル [stock] へのデータ転記を終了しました。", Click(step2.btnPost)(1))
-                 Assert.Equal({"code|character varying", "qty|real", "day|date"},
+                 Assert.Equal({"code|character varying", "qty|double precision", "day|date"},
                               Pg.Rows("SELECT column_name, data_type FROM information_schema.columns WHERE table_name = 'stock' ORDER BY ordinal_position"))
                  ' An empty text cell arrives as '', an empty number or date cell as NULL.
                  Assert.Equal({"|2.5|NULL", "a|1|2024-01-02", "c|NULL|2024-03-04"}, Pg.Rows("SELECT code, qty, to_char(day, 'YYYY-MM-DD') FROM stock ORDER BY code"))
@@ -108,7 +114,7 @@ Public Class TransferTests
     ''' fields of stock are given in their order.
     ''' </summary>
     Private Shared Function ToExistingTable(rows As String) As F122_Post3
-        Pg.Rows("CREATE TABLE stock (code varchar(10), qty integer CHECK (qty < 3), price real, day date); INSERT INTO stock VALUES ('old', 0, NULL, NULL)")
+        Pg.Rows("CREATE TABLE stock (code varchar(10), qty integer CHECK (qty < 3), price double precision, day date); INSERT INTO stock VALUES ('old', 0, NULL, NULL)")
         Assert.Empty(ChooseAccess(OpenTransfer(), MakeAccess(rows), oldTable:="stock"))
         Dim step2 As F121_Post2 = Shown(Of F121_Post2)()
         Assert.False(step2.btnPost.Enabled)
@@ -135,12 +141,26 @@ Public Class TransferTests
     End Sub
 
     <Fact>
-    Public Sub AFailingRowLeavesTheTableAsItWas()
+    Public Sub TakesNumericTextForANumberColumn()
+        OnUi(Sub()
+                 Dim step3 As F122_Post3 = ToExistingTable("('12', 1, NULL, NULL), ('7', 2, 2.5, NULL)")
+                 Pg.Rows("ALTER TABLE stock ALTER code TYPE integer USING NULL")
+                 Assert.Equal({"データを転記を実行します。", "OK  "}, Click(step3.btnPost))
+                 Assert.Equal({"7|2|2.5", "12|1|NULL", "NULL|0|NULL"}, Pg.Rows("SELECT code, qty, price FROM stock ORDER BY code"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFailingRowOrServerLeavesTheTableAsItWas()
         OnUi(Sub()
                  Dim step3 As F122_Post3 = ToExistingTable("('a', 1, NULL, NULL), ('b', 5, NULL, NULL)")
                  step3.rdoReplace.Checked = True
                  Assert.StartsWith("2 番目のデータ転記の操作中にエラーが発生しました。", Click(step3.btnPost)(1))
                  Assert.Equal({"old|0"}, Pg.Rows("SELECT code, qty FROM stock"))
+                 Pg.AllowConnections(False)
+                 Assert.Contains("not currently accepting connections", Click(step3.btnPost)(1))
+                 Assert.True(step3.btnPost.Enabled)
+                 Assert.NotEqual(Cursors.WaitCursor, step3.Cursor)
              End Sub)
     End Sub
 
