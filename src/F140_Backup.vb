@@ -45,7 +45,8 @@ Public Class F140_Backup
 
         If SaveDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             fileSave = SaveDlg.FileName
-            server = "localhost"
+            ' The server whose databases CbxDb_DropDown listed.
+            server = My.Settings.F000Computer
             port = txtPort1.Text.Trim
             user = txtUser1.Text.Trim
             pass = txtPW1.Text
@@ -74,6 +75,8 @@ Public Class F140_Backup
                     p.Start()
 
                     p.WaitForExit()
+                    ' pg_dump ends with another code than 0 when it wrote no whole backup.
+                    If p.ExitCode <> 0 Then Throw New Exception("バックアップできませんでした。（pg_dump 終了コード " & p.ExitCode.ToString & "）")
                     p.Close()
                     ShowMsg("OK", "INF")
 
@@ -181,7 +184,7 @@ Public Class F140_Backup
         ' database.
         If MsgCanceled("データベースを復元します。") Then Exit Sub
 
-        server = "localhost"
+        server = My.Settings.F000Computer
         port = txtPort2.Text.Trim
         user = txtUser2.Text.Trim
         pass = txtPW2.Text
@@ -209,6 +212,8 @@ Public Class F140_Backup
                 p.Start()
 
                 p.WaitForExit()
+                ' psql ends with another code than 0 when it could not connect or read the file.
+                If p.ExitCode <> 0 Then Throw New Exception("復元できませんでした。（psql 終了コード " & p.ExitCode.ToString & "）")
                 p.Close()
             End Using
             ShowMsg("OK", "INF")
