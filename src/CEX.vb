@@ -87,14 +87,15 @@ Public Class CEx
                         Exit For
                     End If
 
-                    wdialog.ProgressMsg = Convert.ToInt32((row * 100) / crow).ToString & "%　（" &
-                        row.ToString & " / " & crow.ToString & " 件）"
+                    ' Sheet row r holds record r - 1.
+                    wdialog.ProgressMsg = Convert.ToInt32(((row - 1) * 100) / crow).ToString & "%　（" &
+                        (row - 1).ToString & " / " & crow.ToString & " 件）"
                     ' The loop runs on the UI thread, and DoEvents is what lets the wait
                     ' dialog repaint and register its abort button.
                     Application.DoEvents()
 
                     If 20 < crow AndAlso
-                    row Mod Math.Floor(crow * 0.05) = 1 Then
+                    (row - 1) Mod Math.Floor(crow * 0.05) = 0 Then
                         wdialog.PerformStep()
                     End If
                 Next

@@ -259,7 +259,7 @@ Public Class F111_TableView
                                 ' divisor is at least 1 (21 * 0.05 rounds to 1).
                                 System.Windows.Forms.Application.DoEvents()
                                 'ステップごとにプログレスバーを一つ分増やす
-                                If _count > 20 AndAlso i Mod System.Convert.ToInt32(_count * 0.05) = 1 Then wd.PerformStep()
+                                If _count > 20 AndAlso (i - 1) Mod System.Convert.ToInt32(_count * 0.05) = 0 Then wd.PerformStep()
                             Loop
 
                             ' rc is the number of rows actually loaded, which can be fewer than
