@@ -6,7 +6,7 @@ Public Class CEx
     Private Const MAX_ROW As Integer = 65536
 
     Public Shared Sub ExcelSave(vform As Form, vfile As String, vdlg As SaveFileDialog, vdt As DataTable)
-        Dim flg As Boolean
+        Dim abort As Boolean
         Dim Books As Object
         Dim Book As Object
         Dim sheets As Object
@@ -49,7 +49,7 @@ Public Class CEx
                 .ReleaseObject(r)
             Next
 
-            flg = False
+            abort = False
             Dim wdialog As New FWaitDialog
             Try
                 wdialog.Text = "Excelファイルに書き込み中・・・"
@@ -83,7 +83,7 @@ Public Class CEx
                     ' Abort is checked only after a whole row is written, so a cancel never
                     ' leaves a partial row.
                     If wdialog.IsAborting Then
-                        flg = True
+                        abort = True
                         Exit For
                     End If
 
@@ -101,7 +101,7 @@ Public Class CEx
                 Next
                 ' After a cancel, Exit Sub still runs the Finally block, so the workbook is
                 ' closed unsaved and Excel is quit.
-                If flg = True Then
+                If abort = True Then
                     wdialog.Close()
                     wdialog = Nothing
                     vform.Enabled = True

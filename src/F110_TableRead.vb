@@ -178,10 +178,10 @@ Public Class F110_TableRead
                         ShowMsg("読出す列が存在しません。", "EXC")
                         Return False
                     End If
-                    Dim cn_name As String = String.Empty
+                    Dim col_name As String = String.Empty
                     For i = 0 To fc - 1
-                        cn_name = dr.GetName(i)
-                        If cn_name.Trim.Length = 0 Then
+                        col_name = dr.GetName(i)
+                        If col_name.Trim.Length = 0 Then
                             dr.Close() : dr = Nothing
                             msg = (i + 1).ToString & " 番目の列名が不適切です。"
                             ShowMsg(msg, "EXC")

@@ -231,11 +231,11 @@ Public Class F111_TableView
                                 _dt.Rows.Add()
                                 ' Row i is the row just added, because i only counts rows already
                                 ' added.
-                                For rw As Integer = 0 To fc - 1
-                                    If IsDBNull(dr(rw)) = False Then
+                                For col As Integer = 0 To fc - 1
+                                    If IsDBNull(dr(col)) = False Then
                                         ' Every value is stored as text in a default String
                                         ' column. Null fields are skipped and stay DBNull.
-                                        _dt.Rows(i)(rw) = dr(rw).ToString
+                                        _dt.Rows(i)(col) = dr(col).ToString
                                     End If
                                 Next
 

@@ -60,7 +60,7 @@ Public Class F121_Post2
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         Dim i As Integer
-        Dim WTblNm As String, WTitl As String
+        Dim WFields As String, WMsg As String
         Dim Cnt As Integer
 
         ' The remaining fields are saved so that returning from step 3 can restore both lists.
@@ -76,26 +76,26 @@ Public Class F121_Post2
         End If
 
         Cnt = Me.lbxSelected.Items.Count
-        WTitl = String.Empty
+        WMsg = String.Empty
 
         If Cnt < 1 Then
             CC.ShowMsg("フィールドを選択してください。", "EXC")
             Exit Sub
         ElseIf Cnt = 1 Then
-            WTitl = "１つのフィールドしか選択されていませんが、このまま続けますか？"
-            If CC.MsgCanceled(WTitl) = True Then Exit Sub
+            WMsg = "１つのフィールドしか選択されていませんが、このまま続けますか？"
+            If CC.MsgCanceled(WMsg) = True Then Exit Sub
 
         End If
 
-        WTblNm = String.Empty
+        WFields = String.Empty
         CC.CntListSelected = Cnt
         ReDim CC.ListSelected(Cnt - 1)
         For i = 0 To Cnt - 1
             CC.ListSelected(i) = Me.lbxSelected.Items.Item(i).ToString
-            WTblNm &= CC.Space(2) + CC.ListSelected(i).Trim
+            WFields &= CC.Space(2) + CC.ListSelected(i).Trim
         Next
-        WTitl = "以下のフィールドを転記します。" & vbNewLine & vbNewLine & WTblNm
-        If Not CC.MsgCanceled(WTitl) Then
+        WMsg = "以下のフィールドを転記します。" & vbNewLine & vbNewLine & WFields
+        If Not CC.MsgCanceled(WMsg) Then
             _toNext = True
             Me.Close()
         End If
@@ -253,13 +253,13 @@ Public Class F121_Post2
         Dim Reader As OleDbDataReader
         Dim i As Integer
         Dim Cnt As Integer = Me.lbxSelected.Items.Count
-        Dim WTitl As String = String.Empty
+        Dim WMsg As String = String.Empty
         If Cnt < 1 Then
             CC.ShowMsg("フィールドを選択してください。", "EXC")
             Exit Sub
         ElseIf Cnt = 1 Then
-            WTitl = "１つのフィールドしか選択されていませんが、転記しますか？"
-            If CC.MsgCanceled(WTitl) = True Then Exit Sub
+            WMsg = "１つのフィールドしか選択されていませんが、転記しますか？"
+            If CC.MsgCanceled(WMsg) = True Then Exit Sub
         Else
             If CC.MsgCanceled("新規テーブル [" & CC.ToTable120 & "] を作成してデータを転記します。") = True Then Exit Sub
         End If
@@ -267,7 +267,7 @@ Public Class F121_Post2
         ' This is disabled before any work, so a second click can't start another copy. Only the
         ' failure paths enable it again; after success it stays disabled.
         btnPost.Enabled = False
-        Dim WItem(Cnt - 1) As String, WFields As String = String.Empty, WValues As String = String.Empty
+        Dim WItem(Cnt - 1) As String, WFields As String = String.Empty, WInsFields As String = String.Empty
 
         For i = 0 To Cnt - 1
             WItem(i) = Me.lbxSelected.Items.Item(i).ToString
@@ -276,14 +276,14 @@ Public Class F121_Post2
             WFields &= "[" & WItem(i).Trim & "], "
             ' This is the quoted column list for the server INSERT. Embedded double quotes are
             ' doubled, so a column named a"b becomes "a""b".
-            WValues &= Chr(34) & WItem(i).Trim.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34) & ", "
+            WInsFields &= Chr(34) & WItem(i).Trim.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34) & ", "
         Next
         ' Trim removes the trailing space, and Substring then drops the last comma. For example,
         ' "[a], [b], " becomes "[a], [b]".
         WFields = WFields.Trim
         WFields = WFields.Substring(0, WFields.Length - 1)
-        WValues = WValues.Trim
-        WValues = WValues.Substring(0, WValues.Length - 1)
+        WInsFields = WInsFields.Trim
+        WInsFields = WInsFields.Substring(0, WInsFields.Length - 1)
 
         Cnn = New OleDbConnection(CC.PreCnStAc & CC.AccessOP)
         Dim CmdStr As String = String.Empty
@@ -358,7 +358,7 @@ Public Class F121_Post2
         Cmd2 = Nothing
 
         'INSERT文
-        Dim WStr As String = "INSERT INTO " & CC.ToTable120 & " (" & WValues & ") VALUES ("
+        Dim WStr As String = "INSERT INTO " & CC.ToTable120 & " (" & WInsFields & ") VALUES ("
         For i = 0 To Cnt - 1
             ' Placeholder i must match parameter "f" plus the same padded index, which is bound to
             ' reader column i. Both names are built the same way for that reason.
@@ -400,8 +400,8 @@ Public Class F121_Post2
                     ' Each row is inserted by its own command. Rows before the failing one stay in
                     ' the new table.
                     Me.Cursor = Cursors.Default
-                    WTitl = RecCnt.ToString & " 番目のデータ書込みに失敗しました。" & vbNewLine & vbNewLine & ex.Message
-                    CC.ShowMsg(WTitl, "EXC")
+                    WMsg = RecCnt.ToString & " 番目のデータ書込みに失敗しました。" & vbNewLine & vbNewLine & ex.Message
+                    CC.ShowMsg(WMsg, "EXC")
                     btnPost.Enabled = True
                     Exit Sub
                 End Try
@@ -415,7 +415,7 @@ Public Class F121_Post2
         Cnn.Close()
         Cnn = Nothing
         Me.Cursor = Cursors.Default
-        WTitl = "新規テーブル [" & CC.ToTable120 & "] へのデータ転記を終了しました。"
-        CC.ShowMsg(WTitl, "INF")
+        WMsg = "新規テーブル [" & CC.ToTable120 & "] へのデータ転記を終了しました。"
+        CC.ShowMsg(WMsg, "INF")
     End Sub
 End Class

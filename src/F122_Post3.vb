@@ -230,19 +230,19 @@ Public Class F122_Post3
         Me.Cursor = Cursors.WaitCursor
 
         '転記SELECT文バックエンドフィールド名リスト
-        Dim pcTo As String = String.Empty
+        Dim pcFrom As String = String.Empty
         For pcol = 0 To colTo - 1
             fStr = ListSelected(pcol).Trim  'バックエンド フィールド名
             ' Square brackets delimit identifiers for the OLE DB source.
-            pcTo = pcTo & "[" & fStr & "], "
+            pcFrom = pcFrom & "[" & fStr & "], "
         Next
-        pcTo = pcTo.Trim
-        pcTo = pcTo.Substring(0, pcTo.Length - 1)
+        pcFrom = pcFrom.Trim
+        pcFrom = pcFrom.Substring(0, pcFrom.Length - 1)
 
         '転記元リーダーの取得
         Dim cn As New OleDb.OleDbConnection(PreCnStAc & AccessOP)
         cn.Open()
-        Dim cmd As New OleDb.OleDbCommand("SELECT " & pcTo & " FROM TF120", cn)
+        Dim cmd As New OleDb.OleDbCommand("SELECT " & pcFrom & " FROM TF120", cn)
         Dim rd As OleDb.OleDbDataReader
         Try
             rd = cmd.ExecuteReader
@@ -254,8 +254,8 @@ Public Class F122_Post3
         ' This is the row step for progress messages. Convert.ToInt32 rounds, so 250 records gives
         ' 25. The minimum of 1 keeps the Mod below from dividing by zero when there are fewer than
         ' 5 records.
-        Dim recTo As Integer = Convert.ToInt32(_record / 10)    '暫定10%単位
-        If recTo < 1 Then recTo = 1
+        Dim recStep As Integer = Convert.ToInt32(_record / 10)    '暫定10%単位
+        If recStep < 1 Then recStep = 1
 
         '転記先への接続
         Dim oc As New Npgsql.NpgsqlConnection(_cnst)
@@ -418,9 +418,9 @@ Public Class F122_Post3
             osins = Nothing
 
             '進捗メッセージ
-            If irow Mod recTo = 0 Then              '暫定10%単位
-                ' Example: with recTo 25, row 50 shows 50 \ 25 * 10 = 20 %.
-                lblMsg.Text = "メッセージ ：" & (irow \ recTo * 10).ToString() & " ％まで、転記終了"
+            If irow Mod recStep = 0 Then              '暫定10%単位
+                ' Example: with recStep 25, row 50 shows 50 \ 25 * 10 = 20 %.
+                lblMsg.Text = "メッセージ ：" & (irow \ recStep * 10).ToString() & " ％まで、転記終了"
                 Application.DoEvents()
             End If
 
