@@ -180,7 +180,7 @@ Public Class CC
         Dim dstFilefp As String
         dstFilefp = ROAM_FLD & "postgresql\pgpass.conf"
         If File.Exists(dstFilefp) Then
-            File.Delete(ROAM_FLD & "postgresql\pgpass.conf")
+            File.Delete(dstFilefp)
         End If
     End Sub
 

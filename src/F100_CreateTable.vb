@@ -406,7 +406,7 @@ Public Class F100_CreateTable
                   MessageBoxIcon.Question, _
                   MessageBoxDefaultButton.Button2 _
             )
-            rtn = CBool(rsp = DialogResult.OK)
+            rtn = (rsp = DialogResult.OK)
 
         ElseIf vclm.def.Length > 0 And vclm.unique = True Then
             Dim rsp As DialogResult
@@ -421,7 +421,7 @@ Public Class F100_CreateTable
                   MessageBoxIcon.Question, _
                   MessageBoxDefaultButton.Button2 _
             )
-            rtn = CBool(rsp = DialogResult.OK)
+            rtn = (rsp = DialogResult.OK)
 
         ElseIf _
         (ctyp = TYP_DEC Or ctyp = TYP_NUM) AndAlso dsiz.Length = 0 Then
@@ -499,20 +499,17 @@ EXT:
 
         Try
 
-            Using conn As New NpgsqlConnection(_cnst)
-                Dim tables As List(Of String) = CC.GetTableList()
+            Dim tables As List(Of String) = CC.GetTableList()
 
-                Dim i As Integer
-                For i = 0 To tables.Count - 1
-                    ' Table names are compared ignoring case, for the same folding reason.
-                    If tables(i).ToLower() = table.ToLower() Then
-                        CC.ShowMsg("[" & table & "] は作成済みです。", "EXC")
-                        result = True
-                        Exit Try
-                    End If
-                Next i
-
-            End Using
+            Dim i As Integer
+            For i = 0 To tables.Count - 1
+                ' Table names are compared ignoring case, for the same folding reason.
+                If tables(i).ToLower() = table.ToLower() Then
+                    CC.ShowMsg("[" & table & "] は作成済みです。", "EXC")
+                    result = True
+                    Exit Try
+                End If
+            Next i
 
         Catch ex As Exception
             ' Any failure during the check counts as "exists", so no table is created when the
@@ -538,7 +535,6 @@ EXT:
 
         Try
 
-            Dim clmstr As String = String.Empty
             Dim clmname As String
             Dim i As Integer
 
@@ -572,9 +568,8 @@ EXT:
 
                         lstColumn.Add(clmcol)
                     Else
-                        clmstr = clmname
                         lstColumn.Clear()
-                        CC.ShowMsg("複数個の[" & clmstr & "]列が存在します。", "EXC")
+                        CC.ShowMsg("複数個の[" & clmname & "]列が存在します。", "EXC")
                         GetLstColumn = lstColumn
                         Exit Function
                     End If
@@ -778,7 +773,7 @@ EXT:
         Dim siz As String = CC.NullCheck(e.FormattedValue).Trim()
         If siz.Length = 0 Then Exit Sub
 
-        Dim ctyp As String = CC.NullCheck(row.Cells(CLM_TYP).Value).ToString()
+        Dim ctyp As String = CC.NullCheck(row.Cells(CLM_TYP).Value)
         Select Case ctyp
 
             Case TYP_CHR, TYP_VCH
@@ -928,8 +923,7 @@ EXT:
     Private Sub SetItems2DgvComboTypeCell( _
     ByVal vcell As DataGridViewCell)
 
-        Dim ccmb As New DataGridViewComboBoxCell
-        ccmb = CType(vcell, DataGridViewComboBoxCell)
+        Dim ccmb As DataGridViewComboBoxCell = CType(vcell, DataGridViewComboBoxCell)
 
         ' The list is filled afresh, because ↑ and ↓ raise RowsAdded for a row that has it already.
         ccmb.Items.Clear()
