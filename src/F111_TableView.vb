@@ -254,7 +254,7 @@ Public Class F111_TableView
                                 '読取り件数の表示
                                 wd.ProgressMsg = CType(i * 100 / _count, Integer).ToString & "%　（" & i.ToString & " / " & _count.ToString & " 件）"
                                 ' Lets the wait dialog repaint and take a cancel click. The form
-                                ' was disabled at 406 so the user cannot act on it during this
+                                ' was disabled above so the user cannot act on it during this
                                 ' pump. The step check below is guarded by _count > 20, so the
                                 ' divisor is at least 1 (21 * 0.05 rounds to 1).
                                 System.Windows.Forms.Application.DoEvents()
