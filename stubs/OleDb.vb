@@ -3,7 +3,8 @@
 ' taken over the ones in System.Data. The "Access database" of a connection string is an SQLite
 ' file (Mono.Data.Sqlite; a zero-byte file is an empty database), and with "Extended
 ' Properties=Excel" the file is a workbook read with NPOI: each sheet is a table "Name$" ("'My
-' Sheet$'" where the name has other than letters, digits and _) whose row 1 holds the column names. Only the members and the SQL that the transfer forms use are here.
+' Sheet$'" where the name has other than letters, digits and _) whose row 1 holds the column
+' names. Only the members and the SQL that the transfer forms use are here.
 Imports System.Data.Common
 Imports System.IO
 Imports System.Text.RegularExpressions
